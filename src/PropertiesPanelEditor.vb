@@ -95,19 +95,19 @@ Partial Public Class PropertiesPanelEditor
     Private Sub ButtonEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonEdit.Click
         'Editボタンをクリック
         '----------------------------------------------------------------------------------
-        Dim entitle As New EditForm
+        Dim dialog As New EditForm
         ' The dialog opens with the stored language and code, or empty strings when none are
         ' stored.
-        entitle.Initialize(SelectedContent.Properties.GetString("lang", ""), SelectedContent.Properties.GetString("code", ""))
-        Dim ret As DialogResult = entitle.ShowDialog()
+        dialog.Initialize(SelectedContent.Properties.GetString("lang", ""), SelectedContent.Properties.GetString("code", ""))
+        Dim ret As DialogResult = dialog.ShowDialog()
         If ret = Windows.Forms.DialogResult.OK Then
             ' Properties are overwritten only on OK. Unlike a new insert, empty code is stored as
             ' given.
-            SelectedContent.Properties.SetString("lang", entitle.Language)
-            SelectedContent.Properties.SetString("code", entitle.Code)
+            SelectedContent.Properties.SetString("lang", dialog.Language)
+            SelectedContent.Properties.SetString("code", dialog.Code)
             ' Refills the list and selects the language chosen in the dialog.
-            SyntaxHighlighterOption.SetDropDownList(CType(ListLanguage, ComboBox), entitle.Language)
+            SyntaxHighlighterOption.SetDropDownList(CType(ListLanguage, ComboBox), dialog.Language)
         End If
-        entitle.Dispose()
+        dialog.Dispose()
     End Sub
 End Class

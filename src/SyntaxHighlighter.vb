@@ -37,23 +37,23 @@ Public Class SyntaxHighlighter
 
         '編集フォームを初期化
         '----------------------------------------------------------------------------------
-        Dim entitle As New EditForm
+        Dim dialog As New EditForm
         ' A new snippet starts with the language from the plugin options, falling back to
         ' DefaultLanguage, and with no code.
-        entitle.Initialize(PluginOption.GetString("lang", SyntaxHighlighterOption.DefaultLanguage), Nothing)
+        dialog.Initialize(PluginOption.GetString("lang", SyntaxHighlighterOption.DefaultLanguage), Nothing)
 
         'フォームを表示
         '----------------------------------------------------------------------------------
-        Dim ret As DialogResult = entitle.ShowDialog(dialogOwner)
+        Dim ret As DialogResult = dialog.ShowDialog(dialogOwner)
         ' Empty code counts as Cancel even after OK, so a blank snippet is never stored.
-        If (String.IsNullOrEmpty(entitle.Code)) = True Then ret = Windows.Forms.DialogResult.Cancel
+        If (String.IsNullOrEmpty(dialog.Code)) = True Then ret = Windows.Forms.DialogResult.Cancel
 
         If ret = Windows.Forms.DialogResult.OK Then
 
             'ドキュメントへの保存
             '----------------------------------------------------------------------------------
-            newContent.Properties.SetString("code", entitle.Code)
-            newContent.Properties.SetString("lang", entitle.Language)
+            newContent.Properties.SetString("code", dialog.Code)
+            newContent.Properties.SetString("lang", dialog.Language)
             ' Display options are copied from the plugin options once, at insert time. Later
             ' option changes leave existing snippets as they are.
             newContent.Properties.SetBoolean("nogutter", PluginOption.GetBoolean("nogutter", False))
@@ -67,7 +67,7 @@ Public Class SyntaxHighlighter
 
         'フォームを閉じる
         '----------------------------------------------------------------------------------
-        entitle.Dispose()
+        dialog.Dispose()
         ' Properties are stored only when OK is returned.
         Return ret
 
