@@ -14,7 +14,7 @@ Partial Public Class PropertiesPanelEditor
     ''' </summary>
     Private Sub PropertiesPanelEditor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' コンボボックスを初期化
-        SyntaxHighlighterOption.SetDropDownList(CType(ListLanguage, ComboBox), SelectedContent.Properties.GetString("lang", ""))
+        SyntaxHighlighterOption.SetDropDownList(ListLanguage, SelectedContent.Properties.GetString("lang", ""))
     End Sub
 
     ''' <summary>
@@ -27,7 +27,7 @@ Partial Public Class PropertiesPanelEditor
         '----------------------------------------------------------------------------------
         Try
             'コンボボックス
-            SyntaxHighlighterOption.SetDropDownList(CType(ListLanguage, ComboBox), SelectedContent.Properties.GetString("lang", ""))
+            SyntaxHighlighterOption.SetDropDownList(ListLanguage, SelectedContent.Properties.GetString("lang", ""))
 
             'No Gutter
             CheckNoGutter.Checked = SelectedContent.Properties.GetBoolean("nogutter", False)
@@ -45,7 +45,7 @@ Partial Public Class PropertiesPanelEditor
             CheckShowColumns.Checked = SelectedContent.Properties.GetBoolean("showcolumns", False)
 
             'Line Value
-            NumericUpDownLineValue.Value = SelectedContent.Properties.GetDecimal("linevalue", CDec(1))
+            NumericUpDownLineValue.Value = SelectedContent.Properties.GetDecimal("linevalue", 1D)
         Catch ex As Exception
         End Try
     End Sub
@@ -99,14 +99,13 @@ Partial Public Class PropertiesPanelEditor
         ' The dialog opens with the stored language and code, or empty strings when none are
         ' stored.
         dialog.Initialize(SelectedContent.Properties.GetString("lang", ""), SelectedContent.Properties.GetString("code", ""))
-        Dim ret As DialogResult = dialog.ShowDialog()
-        If ret = Windows.Forms.DialogResult.OK Then
+        If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Properties are overwritten only on OK. Unlike a new insert, empty code is stored as
             ' given.
             SelectedContent.Properties.SetString("lang", dialog.Language)
             SelectedContent.Properties.SetString("code", dialog.Code)
             ' Refills the list and selects the language chosen in the dialog.
-            SyntaxHighlighterOption.SetDropDownList(CType(ListLanguage, ComboBox), dialog.Language)
+            SyntaxHighlighterOption.SetDropDownList(ListLanguage, dialog.Language)
         End If
         dialog.Dispose()
     End Sub

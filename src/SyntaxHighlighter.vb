@@ -61,7 +61,7 @@ Public Class SyntaxHighlighter
             newContent.Properties.SetBoolean("collapse", PluginOption.GetBoolean("collapse", False))
             newContent.Properties.SetBoolean("firstline", PluginOption.GetBoolean("firstline", False))
             newContent.Properties.SetBoolean("showcolumns", PluginOption.GetBoolean("showcolumns", False))
-            newContent.Properties.SetDecimal("linevalue", PluginOption.GetDecimal("linevalue", CDec(1)))
+            newContent.Properties.SetDecimal("linevalue", PluginOption.GetDecimal("linevalue", 1D))
 
         End If
 
@@ -98,9 +98,6 @@ Public Class SyntaxHighlighter
         If (content Is Nothing) = True Then Return ""
         If (publishingContext Is Nothing) = True Then Return ""
 
-        content = content
-        publishingContext = publishingContext
-
         Return GetPublishHtml(content, publishingContext)
 
     End Function
@@ -130,22 +127,19 @@ Public Class SyntaxHighlighter
         If content.Properties.GetBoolean("collapse", False) = True Then classBuilder.Append(":collapse")
 
         'First Line
-        If content.Properties.GetBoolean("firstline", False) = True Then classBuilder.Append(":firstline[" & content.Properties.GetDecimal("linevalue", CDec(1)) & "]")
+        If content.Properties.GetBoolean("firstline", False) = True Then classBuilder.Append(":firstline[" & content.Properties.GetDecimal("linevalue", 1D) & "]")
 
         'Show Columns
         If content.Properties.GetBoolean("showcolumns", False) = True Then classBuilder.Append(":showcolumns")
 
         'pre
         '----------------------------------------------------------------------------------
-        Dim ret As String = Nothing
         Dim code As String = content.Properties.GetString("code", "")
         ' "&" must be escaped first, or the "&" in "&lt;" would become "&amp;lt;". Example:
         ' "a<b&c" becomes "a&lt;b&amp;c".
         code = code.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;")
         ' name="code" is what HighlightAll('code') looks for in the editor preview.
-        ret = "<pre name=""code"" class=""" & classBuilder.ToString & """>" & code & "</pre>"
-
-        Return ret
+        Return "<pre name=""code"" class=""" & classBuilder.ToString & """>" & code & "</pre>"
 
     End Function
 
