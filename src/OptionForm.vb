@@ -86,7 +86,7 @@ Public Class OptionForm
     End Sub
 #End Region
 
-#Region " Enable NumericUpDownLineValue Only if Firsline is checked "
+#Region " Enable NumericUpDownLineValue Only if First Line is checked "
     Private Sub CheckFirstLine_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckFirstLine.CheckedChanged
         NumericUpDownLineValue.Enabled = CheckFirstLine.Checked
     End Sub

@@ -240,15 +240,15 @@ Public Class SyntaxHighlighter
         End Try
 
         'プレビューに表示するHTML作成
-        Dim temp As Integer
+        Dim bodyIndex As Integer
         Dim ret As String
         Try
-            temp = html.IndexOf("<BODY>")
+            bodyIndex = html.IndexOf("<BODY>")
             ' Keeps the text between the opening BODY tag and the last SCRIPT tag, so the
             ' highlight script is not repeated in the editor. This relies on the upper-case tag
             ' names written above. Missing markers or out-of-range positions throw and use the
             ' fallback.
-            ret = html.Substring(temp + "<BODY>".Length, html.LastIndexOf("<SCRIPT") - "<SCRIPT".Length - 1)
+            ret = html.Substring(bodyIndex + "<BODY>".Length, html.LastIndexOf("<SCRIPT") - "<SCRIPT".Length - 1)
         Catch ex As Exception
             ret = MyBase.GenerateEditorHtml(content, publishingContext)
         End Try

@@ -17,9 +17,9 @@ Public NotInheritable Class SyntaxHighlighterOption
 
         ' Parallel to the captions, e.g. index 5, "JavaScript", maps to "js".
         Dim aliases() As String = New String() {"c", "c#", "css", "delphi", "java", "js", "php", "py", "ruby", "sql", "vb", "xml"}
-        Dim ret As Integer = Array.IndexOf(Of String)(GetLanguageCaptions, name)
-        If ret >= 0 Then
-            Return aliases(ret)
+        Dim index As Integer = Array.IndexOf(Of String)(GetLanguageCaptions, name)
+        If index >= 0 Then
+            Return aliases(index)
         Else
             ' Unknown or Nothing names yield an empty alias.
             Return ""
@@ -36,12 +36,12 @@ Public NotInheritable Class SyntaxHighlighterOption
         dropDownList.Items.Clear()
         dropDownList.Items.AddRange(GetLanguageCaptions)
 
-        Dim ret As Integer = Array.IndexOf(Of String)(GetLanguageCaptions, selectedItem)
+        Dim index As Integer = Array.IndexOf(Of String)(GetLanguageCaptions, selectedItem)
         ' Nothing or an unknown name selects index 0, "C++".
-        If selectedItem Is Nothing OrElse ret < 0 Then
+        If selectedItem Is Nothing OrElse index < 0 Then
             dropDownList.SelectedIndex = 0
         Else
-            dropDownList.SelectedIndex = ret
+            dropDownList.SelectedIndex = index
         End If
     End Sub
 
